@@ -34,10 +34,10 @@ Public Class frmGetFiles
 
         Filelist.Items.AddRange(FilenameDisplay.ToArray())
         Filelist.Sorted = True
-        Button2.Enabled = False
+        btnBack.Enabled = False
     End Sub
 
-    Private Sub Button1_Click(sender As System.Object, e As System.EventArgs) Handles Button1.Click
+    Private Sub btnDone_Click(sender As System.Object, e As System.EventArgs) Handles btnDone.Click
         Me.Close()
     End Sub
 
@@ -81,7 +81,7 @@ Public Class frmGetFiles
             Filelist.Items.AddRange(myArray.ToArray())
 
             mode = 1
-            Button2.Enabled = True
+            btnBack.Enabled = True
 
         Else
             ' don't want command to wait, else command keeps looping
@@ -93,7 +93,7 @@ Public Class frmGetFiles
         End If
     End Sub
 
-    Private Sub Button2_Click(sender As System.Object, e As System.EventArgs) Handles Button2.Click
+    Private Sub btnBack_Click(sender As System.Object, e As System.EventArgs) Handles btnBack.Click
         If mode = 1 Then
             Filelist.Items.Clear()
             Filelist.Items.AddRange(FilenameDisplay.ToArray())
@@ -101,7 +101,7 @@ Public Class frmGetFiles
             ' re-sort.
             Filelist.Sorted = False
             Filelist.Sorted = True
-            Button2.Enabled = False
+            btnBack.Enabled = False
             mode = 0
         End If
     End Sub
