@@ -76,18 +76,16 @@ Public Class frmGetFiles
             clickedItem = clickedItem.Substring(9)
 
             Dim myList As IEnumerable(Of String) = From fpath As String In FilePathsList Where GetFilename(fpath) = clickedItem Select fpath
-            Dim myArray() As String = myList.ToArray()
             Filelist.Items.Clear()
-            Filelist.Items.AddRange(myArray.ToArray())
+            Filelist.Items.AddRange(myList.ToArray())
 
             mode = 1
             btnBack.Enabled = True
 
         Else
             ' don't want command to wait, else command keeps looping
-            Dim outputLine As String = clickedItem
             ' Quotes keep a path with spaces as one argument.
-            outputLine = "/e, /select, """ + outputLine + """"
+            Dim outputLine As String = "/e, /select, """ + clickedItem + """"
             System.Diagnostics.Process.Start("Explorer.exe", outputLine)
             Me.Close()
         End If
