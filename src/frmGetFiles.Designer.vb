@@ -23,8 +23,8 @@ Partial Class frmGetFiles
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.Filelist = New System.Windows.Forms.ListBox()
-        Me.btnDone = New System.Windows.Forms.Button()
-        Me.btnBack = New System.Windows.Forms.Button()
+        Me.Button1 = New System.Windows.Forms.Button()
+        Me.Button2 = New System.Windows.Forms.Button()
         Me.SuspendLayout()
         '
         'Filelist
@@ -42,23 +42,23 @@ Partial Class frmGetFiles
         Me.Filelist.Sorted = True
         Me.Filelist.TabIndex = 0
         '
-        'btnDone
+        'Button1
         '
-        Me.btnDone.Location = New System.Drawing.Point(298, 12)
-        Me.btnDone.Name = "btnDone"
-        Me.btnDone.Size = New System.Drawing.Size(61, 25)
-        Me.btnDone.TabIndex = 1
-        Me.btnDone.Text = "Done"
-        Me.btnDone.UseVisualStyleBackColor = True
+        Me.Button1.Location = New System.Drawing.Point(298, 12)
+        Me.Button1.Name = "Button1"
+        Me.Button1.Size = New System.Drawing.Size(61, 25)
+        Me.Button1.TabIndex = 1
+        Me.Button1.Text = "Done"
+        Me.Button1.UseVisualStyleBackColor = True
         '
-        'btnBack
+        'Button2
         '
-        Me.btnBack.Location = New System.Drawing.Point(12, 12)
-        Me.btnBack.Name = "btnBack"
-        Me.btnBack.Size = New System.Drawing.Size(61, 25)
-        Me.btnBack.TabIndex = 2
-        Me.btnBack.Text = "Back"
-        Me.btnBack.UseVisualStyleBackColor = True
+        Me.Button2.Location = New System.Drawing.Point(12, 12)
+        Me.Button2.Name = "Button2"
+        Me.Button2.Size = New System.Drawing.Size(61, 25)
+        Me.Button2.TabIndex = 2
+        Me.Button2.Text = "Back"
+        Me.Button2.UseVisualStyleBackColor = True
         '
         'frmGetFiles
         '
@@ -66,8 +66,8 @@ Partial Class frmGetFiles
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(384, 348)
         Me.ControlBox = False
-        Me.Controls.Add(Me.btnBack)
-        Me.Controls.Add(Me.btnDone)
+        Me.Controls.Add(Me.Button2)
+        Me.Controls.Add(Me.Button1)
         Me.Controls.Add(Me.Filelist)
         Me.Name = "frmGetFiles"
         Me.Text = "FileSystemExplorer - GetFiles"
@@ -76,6 +76,6 @@ Partial Class frmGetFiles
 
     End Sub
     Public WithEvents Filelist As System.Windows.Forms.ListBox
-    Friend WithEvents btnDone As System.Windows.Forms.Button
-    Friend WithEvents btnBack As System.Windows.Forms.Button
+    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents Button2 As System.Windows.Forms.Button
 End Class

@@ -34,10 +34,10 @@ Public Class frmGetFiles
 
         Filelist.Items.AddRange(FilenameDisplay.ToArray())
         Filelist.Sorted = True
-        btnBack.Enabled = False
+        Button2.Enabled = False
     End Sub
 
-    Private Sub btnDone_Click(sender As System.Object, e As System.EventArgs) Handles btnDone.Click
+    Private Sub Button1_Click(sender As System.Object, e As System.EventArgs) Handles Button1.Click
         Me.Close()
     End Sub
 
@@ -80,7 +80,7 @@ Public Class frmGetFiles
             Filelist.Items.AddRange(myList.ToArray())
 
             mode = 1
-            btnBack.Enabled = True
+            Button2.Enabled = True
 
         Else
             ' don't want command to wait, else command keeps looping
@@ -91,7 +91,7 @@ Public Class frmGetFiles
         End If
     End Sub
 
-    Private Sub btnBack_Click(sender As System.Object, e As System.EventArgs) Handles btnBack.Click
+    Private Sub Button2_Click(sender As System.Object, e As System.EventArgs) Handles Button2.Click
         If mode = 1 Then
             Filelist.Items.Clear()
             Filelist.Items.AddRange(FilenameDisplay.ToArray())
@@ -99,7 +99,7 @@ Public Class frmGetFiles
             ' re-sort.
             Filelist.Sorted = False
             Filelist.Sorted = True
-            btnBack.Enabled = False
+            Button2.Enabled = False
             mode = 0
         End If
     End Sub

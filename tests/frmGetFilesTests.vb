@@ -30,8 +30,8 @@ Public Class frmGetFilesTests
                 If names IsNot Nothing OrElse Application.OpenForms.Count = 0 Then Exit Sub
                 Dim form As frmGetFiles = CType(Application.OpenForms(0), frmGetFiles)
                 names = Items(form)
-                backEnabled = form.btnBack.Enabled
-                form.btnDone.PerformClick()
+                backEnabled = form.Button2.Enabled
+                form.Button1.PerformClick()
             End Sub
         AddHandler Application.Idle, onIdle
         Global.FileSystemDB.My.MyApplication.Main({"C:\docs\b.txt", "C:\docs\a.txt", "D:\backup\a.txt"})
@@ -47,11 +47,11 @@ Public Class frmGetFilesTests
         Using form = Shown({"C:\docs\b.txt", "C:\docs\a.txt", "D:\backup\a.txt"}, {"a.txt", "b.txt"})
             DoubleClick(form, 1)
             Assert.Equal({"C:\docs\a.txt", "D:\backup\a.txt"}, Items(form))
-            Assert.True(form.btnBack.Enabled)
+            Assert.True(form.Button2.Enabled)
 
-            form.btnBack.PerformClick()
+            form.Button2.PerformClick()
             Assert.Equal({"    1    b.txt", "    2    a.txt"}, Items(form))
-            Assert.False(form.btnBack.Enabled)
+            Assert.False(form.Button2.Enabled)
         End Using
     End Sub
 
@@ -91,7 +91,7 @@ Public Class frmGetFilesTests
         Using form = Shown({"C:\docs\a.txt"}, {"a.txt"})
             DoubleClick(form, -1)
             Assert.Equal({"    1    a.txt"}, Items(form))
-            Assert.False(form.btnBack.Enabled)
+            Assert.False(form.Button2.Enabled)
         End Using
     End Sub
 
